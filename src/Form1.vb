@@ -353,8 +353,11 @@ Public Class Form1
 
     ' This method will be called when the thread is completed.
     Private Sub readWithoutInterruptWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles readWithoutInterruptWorker.RunWorkerCompleted
-        ' No need to reset all controls since we set StopButton.Enabled = false
-        resultBox.Text = ""
+        ' No need to reset all controls since we set StopButton.Enabled = false. A loop that a
+        ' board error ended leaves Stop enabled and the error in the result box.
+        If Not StopButton.Enabled Then
+            resultBox.Text = ""
+        End If
     End Sub
 
     Private Sub readWithoutInterruptWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles readWithoutInterruptWorker.ProgressChanged
