@@ -2,9 +2,6 @@
 ' lack. It has board 0 only. The input voltages come from the environment variable PCI3120_INPUTS,
 ' read when the board is opened: the volts of inputs 0, 1, 2 and on, separated by ";", with "." as
 ' the decimal point; an input not given is at 0 V. Every call returns 0 when it succeeds.
-Imports System.Globalization
-Imports System.Threading
-
 Public Class EndOfSequenceEventArgs
     Inherits EventArgs
 
