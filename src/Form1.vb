@@ -73,8 +73,8 @@ Public Class Form1
     Private Sub SetText(ByVal [text] As String)
         resultBox.Text = [text]
         progressBar.Style = ProgressBarStyle.Blocks
-        ' Only interrupt mode re-enables Read here; in the background mode StopButton_Click does
-        ' it.
+        ' Only interrupt mode re-enables Read here; in the background mode
+        ' readWithoutInterruptWorker_RunWorkerCompleted or StopButton_Click does it.
         If yesRadio.Checked Then
             readButton.Enabled = True
         End If
@@ -313,7 +313,7 @@ Public Class Form1
         ' Allocated once and overwritten on every pass of the loop.
         Dim destinationArray(readConfig.channelCount - 1) As UInt16
 
-        readButton.Enabled = False
+        readButton.Invoke(New MethodInvoker(Sub() readButton.Enabled = False))
 
         ' The loop ends only when StopButton_Click clears StopButton.Enabled; CancellationPending
         ' is never checked here.
@@ -345,7 +345,9 @@ Public Class Form1
         If readWithoutInterruptWorker.IsBusy Then
             readWithoutInterruptWorker.CancelAsync()
         End If
-        readButton.Enabled = True
+        ' While the loop still runs its last read, readWithoutInterruptWorker_RunWorkerCompleted
+        ' enables Read, so that RunWorkerAsync never finds the worker busy.
+        readButton.Enabled = Not readWithoutInterruptWorker.IsBusy
         resultBox.Text = ""
         channelSelectionBox.Enabled = True
         sequenceBox.Enabled = True
@@ -353,10 +355,11 @@ Public Class Form1
 
     ' This method will be called when the thread is completed.
     Private Sub readWithoutInterruptWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles readWithoutInterruptWorker.RunWorkerCompleted
-        ' No need to reset all controls since we set StopButton.Enabled = false. A loop that a
-        ' board error ended leaves Stop enabled and the error in the result box.
+        ' StopButton_Click has reset the other controls. A loop that a board error ended leaves
+        ' Stop enabled, Read disabled and the error in the result box.
         If Not StopButton.Enabled Then
             resultBox.Text = ""
+            readButton.Enabled = True
         End If
     End Sub
 

@@ -99,6 +99,8 @@ Public Class Form1Tests
         Choose("seRadio")
         Choose("Unipolar")
         Choose("noRadio")
+        ' A read of the two channels takes 2 x 32767 us, so Stop comes while the loop reads.
+        Find(Of TextBox)("convertingTimeText").Text = "32767"
         Click("readButton")
         Dim readings As String = "Channel 2 = 819" & nl & "Channel 5 = 2457" & nl
         Assert.True(WaitFor(Function() ResultText() = readings))
@@ -108,10 +110,10 @@ Public Class Form1Tests
         Assert.True(WaitFor(Function() ResultText() = readings))
 
         Click("StopButton")
-        ' Lets a reading still on its way arrive and the loop end.
-        WaitFor(Function() False, 300)
+        ' Read comes back only when the loop has ended, so it can't start the worker while busy.
+        Assert.False(Find(Of Button)("readButton").Enabled)
+        Assert.True(WaitFor(Function() Find(Of Button)("readButton").Enabled))
         Assert.Equal("", ResultText())
-        Assert.True(Find(Of Button)("readButton").Enabled)
         Assert.True(Find(Of GroupBox)("channelSelectionBox").Enabled)
         Assert.True(Find(Of GroupBox)("sequenceBox").Enabled)
     End Sub
