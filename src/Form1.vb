@@ -19,12 +19,11 @@ Public Class Form1
     Public Delegate Sub SetTextDelegate(ByVal [text] As String)
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim mybrd As Integer = 0
         Dim errCode As Integer = 0
         ' StopButton.Enabled also serves as the run flag of the background read loop, so it starts
         ' False.
         StopButton.Enabled = False
-        board = PCI3120.OpenBoard(CShort(0))
+        board = PCI3120.OpenBoard(0)
         If IsNothing(board) Then
             MessageBox.Show("Error OpenBoard returned null")
             Me.Close()
@@ -231,7 +230,7 @@ Public Class Form1
         If yesRadio.Checked Then
             ' destinationArray is not read on this path; the values are shown by
             ' board_EndOfSequenceEventReceived.
-            Dim errCode As Integer = board.ReadMoreAnalogInputs(Convert.ToByte(selectChannelCount), channelArray, gainArray, polarArray, CUShort(convertingTime), CByte(1), destinationArray)
+            Dim errCode As Integer = board.ReadMoreAnalogInputs(Convert.ToByte(selectChannelCount), channelArray, gainArray, polarArray, CUShort(convertingTime), 1, destinationArray)
             If errCode <> 0 Then
                 ' SetText also resets the progress bar and re-enables Read, since yesRadio is
                 ' checked.
@@ -257,7 +256,7 @@ Public Class Form1
         If seRadio.Checked Then
 
             ' Mode code 1 is used for SE and 2 for DIFF.
-            Dim errCode As Integer = board.SetAnalogInputMode(CByte(1))
+            Dim errCode As Integer = board.SetAnalogInputMode(1)
             If errCode <> 0 Then
                 MessageBox.Show("SetAnalogInputMode error : " & errCode.ToString)
                 Return
@@ -277,7 +276,7 @@ Public Class Form1
     'Called when the diffRadio CheckBox state changes
     Private Sub diffRadio_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles diffRadio.CheckedChanged
         If diffRadio.Checked Then
-            Dim errCode As Integer = board.SetAnalogInputMode(CByte(2))
+            Dim errCode As Integer = board.SetAnalogInputMode(2)
             If errCode <> 0 Then
                 MessageBox.Show("SetAnalogInputMode error : " & errCode.ToString)
                 Return
@@ -319,7 +318,7 @@ Public Class Form1
         ' is never checked here.
         While StopButton.Enabled
             Dim displayString As String = String.Empty
-            errCode = board.ReadMoreAnalogInputs(readConfig.channelCount, readConfig.channelArray, readConfig.gainArray, readConfig.polarityArray, CUShort(readConfig.convertingTime), CByte(0), destinationArray)
+            errCode = board.ReadMoreAnalogInputs(readConfig.channelCount, readConfig.channelArray, readConfig.gainArray, readConfig.polarityArray, CUShort(readConfig.convertingTime), 0, destinationArray)
             If errCode <> 0 Then
                 ' ReadMoreAnalogInputs has failed.
                 resultBox.Invoke(New SetTextDelegate(AddressOf SetText), New Object() {"ReadMoreAnalogInputs error : " + errCode.ToString})
