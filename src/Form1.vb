@@ -142,15 +142,15 @@ Public Class Form1
         Dim cpt As Integer = 0
         ' The upper bound is count - 1, so the array has exactly one slot per checked box. Indices
         ' are written in ascending channel order; for channels 0, 3 and 7 the result is {0, 3, 7}.
-        Dim y(getSelectChannelsCount() - 1) As Byte
+        Dim selectedChannels(getSelectChannelsCount() - 1) As Byte
         Dim i As Integer = 0
         For i = 0 To inputCount - 1
             If channelsBox(i).Checked Then
-                y(cpt) = Convert.ToByte(i)
+                selectedChannels(cpt) = Convert.ToByte(i)
                 cpt = cpt + 1
             End If
         Next
-        Return y
+        Return selectedChannels
     End Function
 
     ' Called when the read button is clicked
